@@ -96,7 +96,7 @@ Public Class ajaxHandler_menu
             End If
 
         Catch ex As Exception
-            str = ex.Message
+            Throw
         End Try
 
         Response.Expires = -1

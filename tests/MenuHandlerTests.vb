@@ -1,3 +1,4 @@
+Imports System.Net
 Imports System.Net.Http
 Imports Xunit
 
@@ -10,6 +11,10 @@ Public Class MenuHandlerTests
         Return client.GetStringAsync("menu.aspx?" & query).Result
     End Function
 
+    Private Shared Function GetStatus(query As String) As HttpStatusCode
+        Return client.GetAsync("menu.aspx?" & query).Result.StatusCode
+    End Function
+
     <Fact>
     Public Sub MenuAnswersTheSubmenusTheSignedInUserMayOpenAsAttributes()
         Dim body = GetBody("menuid=1")
@@ -19,8 +24,8 @@ Public Class MenuHandlerTests
     End Sub
 
     <Fact>
-    Public Sub MenuWithoutIdAnswersTheConversionError()
-        Assert.Equal("Conversion from string """" to type 'Integer' is not valid.", GetBody("menuid="))
+    Public Sub MenuWithoutIdAnswersAServerError()
+        Assert.Equal(HttpStatusCode.InternalServerError, GetStatus("menuid="))
     End Sub
 
     <Fact>
@@ -29,9 +34,9 @@ Public Class MenuHandlerTests
     End Sub
 
     <Fact>
-    Public Sub KnownAccountAnswersThePageAndUnknownOneTheMissingRow()
+    Public Sub KnownAccountAnswersThePageAndUnknownOneAServerError()
         Assert.Contains("id=""uxHParentMenuId""", GetBody("accountId=100&orgElementId=5"))
-        Assert.Equal("There is no row at position 0.", GetBody("accountId=100&orgElementId=6"))
+        Assert.Equal(HttpStatusCode.InternalServerError, GetStatus("accountId=100&orgElementId=6"))
     End Sub
 
     <Fact>
