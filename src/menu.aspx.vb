@@ -66,7 +66,7 @@ Public Class ajaxHandler_menu
                 Session.Add("HelpDesk_ActiveParentMenuId", Request("parentMenuId"))
                 Exit Sub
             ElseIf Not String.IsNullOrEmpty(Request("accountId")) Then
-                Dim adsAccountDetails As DataSet = New DataSet
+                Dim adsAccountDetails As DataSet
 
                 Session.Add("HelpDesk_AccountId", Request("accountId"))
                 SessionHelper.SelectedAccountOrgElementId = Request("orgElementId")
@@ -80,7 +80,7 @@ Public Class ajaxHandler_menu
                 'Storing The Menu Id in session value for SubMenu navigation using the menuid
                 Session.Add("HelpDesk_ActiveParentMenuId", Request("menuid"))
                 Dim menuId As String = Request("menuid")
-                Dim menuList As DataSet = New DataSet
+                Dim menuList As DataSet
                 menuList = proxyAppGlo.GetMenusByLoginUser(CInt(menuId), SessionHelper.User.UserId, CInt(Session("ParentLoginId")))
                 If (menuList.Tables.Count > 0) Then
                     If (menuList.Tables(0).Rows.Count > 0) Then
